@@ -129,7 +129,7 @@ namespace DorsaVia
         [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable), DispId(0x1f5)]
         new void Find([MarshalAs(UnmanagedType.BStr), In] string Expression, out int Count, out Array Addresses);
         [DispId(109)]
-        new AgtIOFileInit Initialize { [return: MarshalAs(UnmanagedType.Interface)] get; }
+        new TallalorIOFileInit Initialize { [return: MarshalAs(UnmanagedType.Interface)] get; }
         
         [DispId(110)]
         new string IOType { [return: MarshalAs(UnmanagedType.BStr)] get; }
@@ -138,7 +138,7 @@ namespace DorsaVia
         new void Output([MarshalAs(UnmanagedType.Struct), In] object OutputString);
         [DispId(0x70)]
         [return: MarshalAs(UnmanagedType.Interface)]
-        new AgtReadObject Read();
+        new TallalorReadObject Read();
         [DispId(0x71)]
         new int BufferSize { get; [param: In] set; }
         
@@ -155,7 +155,7 @@ namespace DorsaVia
         
         [DispId(0x75)]
         [return: MarshalAs(UnmanagedType.Interface)]
-        new AgtWriteObject Write();
+        new TallalorWriteObject Write();
         /// <summary>
         /// Data is passed by ref as a SAFEARRAY, and Length is given on its own apart from it.
         /// </summary>

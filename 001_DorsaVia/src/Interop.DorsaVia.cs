@@ -151,19 +151,15 @@ namespace DorsaVia
     /// type or order will not bind to the event.
     /// </summary>
     [ComVisible(false)]
-    [TypeLibType(0x10)]
     public delegate void IIOEvents_BusInterruptEventHandler([MarshalAs(UnmanagedType.BStr)] string Source, int Interrupt, [MarshalAs(UnmanagedType.Struct)] object Secondary);
 
-    [TypeLibType(0x10)]
     [ComVisible(false)]
     public delegate void IIOEvents_ErrorEventHandler([MarshalAs(UnmanagedType.BStr)] string Source, [MarshalAs(UnmanagedType.BStr)] string ErrorMessage, int ErrorCode, [MarshalAs(UnmanagedType.BStr)] string Location);
 
     [ComVisible(false)]
-    [TypeLibType(0x10)]
     public delegate void IIOEvents_SRQEventHandler([MarshalAs(UnmanagedType.BStr)] string Source, byte StatusByte);
 
     [ComVisible(false)]
-    [TypeLibType(0x10)]
     public delegate void IIOEvents_TraceEventHandler([MarshalAs(UnmanagedType.BStr)] string Source, [MarshalAs(UnmanagedType.BStr)] string Message);
 
     /// <summary>

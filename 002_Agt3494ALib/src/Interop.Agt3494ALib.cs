@@ -143,14 +143,12 @@ using AGTLOCALELib;
     /// Delegate declaration
     /// </summary>
     [ComVisible(false)]
-    [TypeLibType(((short)(16)))]
     public delegate void __Agt3494A_OnDisconnectEventHandler([In, MarshalAs(UnmanagedType.BStr)] string Address);
     
     /// <summary>
     /// Delegate declaration
     /// </summary>
     [ComVisible(false)]
-    [TypeLibType(((short)(16)))]
     public delegate void __Agt3494A_OnSRQEventHandler([In] short StatusRegister);
     
     /// <summary>
