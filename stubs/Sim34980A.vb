@@ -200,11 +200,14 @@ Namespace AxAgt3494ALib
         ' voltage channel reads a few millivolts. Both carry a little noise.
         Private Function Formatted(ByVal R As Reading) As String
             Dim taken As DateTime = Started.AddSeconds(R.Time)
-            Dim unit As String = "VDC"
-            Dim value As Double = 0.002 * Math.Sin(R.Time + R.Channel) + 0.00001 * (Noise.NextDouble() - 0.5)
+            Dim unit As String = Nothing
+            Dim value As Double
             If TempUnits.TryGetValue(R.Channel, unit) Then
                 value = 23 + 0.5 * Math.Sin(taken.TimeOfDay.TotalHours * Math.PI / 12) + 0.05 * (Noise.NextDouble() - 0.5)
                 value = If(unit = "F", value * 9 / 5 + 32, If(unit = "K", value + 273.15, value))
+            Else
+                unit = "VDC"
+                value = 0.002 * Math.Sin(R.Time + R.Channel) + 0.00001 * (Noise.NextDouble() - 0.5)
             End If
             Dim fields As New List(Of String) From {Sci(value) & If(ShowUnit, " " & unit, "")}
             If ShowTime Then
