@@ -78,7 +78,7 @@ Namespace AxAgt3494ALib
             ElseIf Matches(Header, "*OPC?") Then
                 Reply("1")
             ElseIf Matches(Header, "CONFigure:TEMPerature") Then
-                For Each ch As Integer In Channels(P(2))
+                For Each ch As Integer In Channels(P.Last())
                     TempUnits(ch) = "C"
                 Next
             ElseIf Matches(Header, "UNIT:TEMPerature") Then
@@ -132,7 +132,7 @@ Namespace AxAgt3494ALib
                 Reply(DateTime.Now.ToString("yyyy,MM,dd", Inv))
             ElseIf Matches(Header, "SYSTem:TIME?") Then
                 Reply(DateTime.Now.ToString("HH,mm,ss", Inv))
-            ElseIf Matches(Header, "DATA:POINTS?") Then
+            ElseIf Matches(Header, "DATA:POINts?") Then
                 Reply(Points().ToString(Inv))
             ElseIf Matches(Header, "DATA:REMove?") Then
                 Dim count As Integer = CInt(Num(P(0)))
