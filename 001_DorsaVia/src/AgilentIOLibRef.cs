@@ -259,9 +259,9 @@ internal sealed partial class IIOEvents_EventProvider : IIOEvents_Event, IDispos
         System.Threading.Monitor.Enter(this);
         try {
             int count;
-            // Count is read once. The loop returns right after its only RemoveAt, so the index
-            // never passes the shrunken list.
-            count = m_aEventSinkHelpers.Count;
+            // Count is read once, as 0 while no handler is registered and the list is null. The loop
+            // returns right after its only RemoveAt, so the index never passes the shrunken list.
+            count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
             int index;
             index = 0;
             if ((0 >= count)) {
@@ -296,7 +296,7 @@ internal sealed partial class IIOEvents_EventProvider : IIOEvents_Event, IDispos
                 }
                 while ((index < count));
             }
-            // If no sink matches, or the list is empty, nothing changes. Removing an unknown
+            // If no sink matches, or the list is empty or null, nothing changes. Removing an unknown
             // handler does nothing.
             return;
         }
@@ -336,7 +336,7 @@ internal sealed partial class IIOEvents_EventProvider : IIOEvents_Event, IDispos
         System.Threading.Monitor.Enter(this);
         try {
             int count;
-            count = m_aEventSinkHelpers.Count;
+            count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
             int index;
             index = 0;
             if ((0 >= count)) {
@@ -400,7 +400,7 @@ internal sealed partial class IIOEvents_EventProvider : IIOEvents_Event, IDispos
         System.Threading.Monitor.Enter(this);
         try {
             int count;
-            count = m_aEventSinkHelpers.Count;
+            count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
             int index;
             index = 0;
             if ((0 >= count)) {
@@ -464,7 +464,7 @@ internal sealed partial class IIOEvents_EventProvider : IIOEvents_Event, IDispos
         System.Threading.Monitor.Enter(this);
         try {
             int count;
-            count = m_aEventSinkHelpers.Count;
+            count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
             int index;
             index = 0;
             if ((0 >= count)) {
