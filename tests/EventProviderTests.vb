@@ -11,6 +11,9 @@ Public Class EventProviderTests
         ioEvents.remove_Trace(AddressOf Handler)
         ioEvents.remove_Error(AddressOf Handler)
         ioEvents.remove_SRQ(AddressOf Handler)
+        Dim controlEvents As New Agt3494ALib.__Agt3494A_EventProvider(Nothing)
+        controlEvents.remove_OnDisconnect(AddressOf Handler)
+        controlEvents.remove_OnSRQ(AddressOf Handler)
     End Sub
 
     Private Shared Sub Handler()

@@ -257,7 +257,7 @@ using AGTLOCALELib;
             m_ConnectionPointContainer.FindConnectionPoint(ref eventsInterfaceId, out connectionPoint);
             m_ConnectionPoint = ((UCOMIConnectionPoint)(connectionPoint));
             // The sink list is created together with the connection point, so it is null whenever
-            // m_ConnectionPoint is null.
+            // m_ConnectionPoint is null, and the remove_ methods then count no sinks.
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
         
@@ -296,7 +296,7 @@ using AGTLOCALELib;
         public void remove_OnDisconnect(__Agt3494A_OnDisconnectEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aEventSinkHelpers.Count;
+                int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
                 int index = 0;
                 if ((index < count)) {
                     // Takes the first sink whose disconnect delegate equals the handler, so a
@@ -366,7 +366,7 @@ using AGTLOCALELib;
         public void remove_OnSRQ(__Agt3494A_OnSRQEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aEventSinkHelpers.Count;
+                int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
                 int index = 0;
                 if ((index < count)) {
                     // Takes the first sink whose SRQ delegate equals the handler, so a handler
