@@ -10,24 +10,24 @@ namespace DorsaVia {
     /// non-dispatch interface.
     /// </summary>
     [ComImport()]
-    [TypeLibType(((short)(18)))]
+    [TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FCanCreate)]
 [Guid("AFF8D8E4-CE0D-11D3-98BB-00108301CB39")]
 [ClassInterface(ClassInterfaceType.None)]
 public class TallalorIOFileInitClass : IInitialize, TallalorIOFileInit, IFileIOInit {
     
-    [DispId(((int)(1)))]
+    [DispId(1)]
     [MethodImpl(MethodImplOptions.InternalCall)]
 public virtual extern  void Close();
-    [DispId(((int)(2)))]
+    [DispId(2)]
     [MethodImpl(MethodImplOptions.InternalCall)]
 public virtual extern  void InitializationProperties([Out, MarshalAs(UnmanagedType.Struct)] out object pVal);
-    [DispId(((int)(3)))]
+    [DispId(3)]
     [MethodImpl(MethodImplOptions.InternalCall)]
 public virtual extern  void Initialize();
-    [DispId(((int)(4)))]
+    [DispId(4)]
     [MethodImpl(MethodImplOptions.InternalCall)]
 public virtual extern  void LoadPropertyBag([In, MarshalAs(UnmanagedType.Interface)] IPropertyBag pPropBag);
-    [DispId(((int)(5)))]
+    [DispId(5)]
     [MethodImpl(MethodImplOptions.InternalCall)]
 public virtual extern  void SavePropertyBag([In, MarshalAs(UnmanagedType.Interface)] IPropertyBag pPropBag);
     [MethodImpl(MethodImplOptions.InternalCall)]
@@ -36,15 +36,15 @@ public virtual extern  void SetFile([In] ref int FileData);
 
 [ComImport()]
 [Guid("AFF8D8E1-CE0D-11D3-98BB-00108301CB39")]
-[TypeLibType(((short)(2)))]
+[TypeLibType(TypeLibTypeFlags.FCanCreate)]
 [ClassInterface(ClassInterfaceType.None)]
 public class TallalorIOManagerClass : IIOManager, TallalorIOManager, IEnumIO {
 
-    [DispId(((int)(801)))]
+    [DispId(801)]
     [MethodImpl(MethodImplOptions.InternalCall)]
 [return: MarshalAs(UnmanagedType.Interface)]
 public virtual extern  IIO ConnectToInstrument([In, MarshalAs(UnmanagedType.BStr)] string IOAddress);
-    [DispId(((int)(803)))]
+    [DispId(803)]
     [MethodImpl(MethodImplOptions.InternalCall)]
     public virtual extern  void FindSpecifiedInstrumentsIEnum([In, MarshalAs(UnmanagedType.BStr)] string Expression, [Out, MarshalAs(UnmanagedType.Interface)] out IEnumIO ppIEnumIO);
     [MethodImpl(MethodImplOptions.InternalCall)]
@@ -59,57 +59,57 @@ public virtual extern  void Next([In] int celt, [Out, MarshalAs(UnmanagedType.In
 
 [ComImport()]
 [Guid("AFF8D8E5-CE0D-11D3-98BB-00108301CB39")]
-[TypeLibType(((short)(2)))]
+[TypeLibType(TypeLibTypeFlags.FCanCreate)]
 [ClassInterface(ClassInterfaceType.None)]
 [ComSourceInterfaces("DorsaVia.IIOEvents\0\0")]
 public class TallalorIOServerClass : IIO, TallalorIOServer, IIOEvents_Event, IComponent, ILog {
 
     /// <summary>
-    /// Type-library flag 64 marks the method hidden, so scripting browsers do not list it. It is
+    /// FHidden marks the method hidden, so scripting browsers do not list it. It is
     /// still callable.
     /// </summary>
-    [DispId(((int)(101)))]
-    [TypeLibFunc(((short)(64)))]
+    [DispId(101)]
+    [TypeLibFunc(TypeLibFuncFlags.FHidden)]
     [MethodImpl(MethodImplOptions.InternalCall)]
     public virtual extern  bool CanHandleConnectionName([In, MarshalAs(UnmanagedType.BStr)] string ConnectionName);
-    [DispId(((int)(102)))]
+    [DispId(102)]
     [MethodImpl(MethodImplOptions.InternalCall)]
     public virtual extern  void Clear();
-    [DispId(((int)(103)))]
+    [DispId(103)]
     [MethodImpl(MethodImplOptions.InternalCall)]
     public virtual extern  void Connect([In, Optional, MarshalAs(UnmanagedType.Struct)] object ConnectionName);
-    [DispId(((int)(105)))]
+    [DispId(105)]
     [MethodImpl(MethodImplOptions.InternalCall)]
     public virtual extern  void DeviceLock();
-    [DispId(((int)(106)))]
+    [DispId(106)]
     [MethodImpl(MethodImplOptions.InternalCall)]
     public virtual extern  void DeviceUnlock();
-    [DispId(((int)(107)))]
+    [DispId(107)]
     [MethodImpl(MethodImplOptions.InternalCall)]
     public virtual extern  void Enter([In, Out, MarshalAs(UnmanagedType.Struct)] ref object Result, [In, MarshalAs(UnmanagedType.BStr)] string Format = "K");
-    [DispId(((int)(501)))]
-    [TypeLibFunc(((short)(64)))]
+    [DispId(501)]
+    [TypeLibFunc(TypeLibFuncFlags.FHidden)]
     [MethodImpl(MethodImplOptions.InternalCall)]
     public virtual extern  void Find([In, MarshalAs(UnmanagedType.BStr)] string Expression, out int Count, out Array Addresses);
-    [DispId(((int)(111)))]
+    [DispId(111)]
     [MethodImpl(MethodImplOptions.InternalCall)]
     public virtual extern  void Output([In, MarshalAs(UnmanagedType.Struct)] object OutputString);
-    [DispId(((int)(112)))]
+    [DispId(112)]
     [MethodImpl(MethodImplOptions.InternalCall)]
 [return: MarshalAs(UnmanagedType.Interface)]
 public virtual extern  TallalorReadObject Read();
-    [DispId(((int)(114)))]
+    [DispId(114)]
     [MethodImpl(MethodImplOptions.InternalCall)]
     public virtual extern  void ReadBytes([In, Out] ref int Length, [In, Out] ref Array Bytes);
-    [DispId(((int)(120)))]
+    [DispId(120)]
     [MethodImpl(MethodImplOptions.InternalCall)]
 [return: MarshalAs(UnmanagedType.Struct)]
 public virtual extern  object Query([In, MarshalAs(UnmanagedType.Struct)] object OutputString);
-    [DispId(((int)(117)))]
+    [DispId(117)]
     [MethodImpl(MethodImplOptions.InternalCall)]
 [return: MarshalAs(UnmanagedType.Interface)]
 public virtual extern  TallalorWriteObject Write();
-    [DispId(((int)(118)))]
+    [DispId(118)]
     [MethodImpl(MethodImplOptions.InternalCall)]
     public virtual extern  void WriteBytes([In] int Length, [In] ref Array Data);
 
@@ -131,19 +131,19 @@ public virtual extern  TallalorWriteObject Write();
 
 [ComImport()]
 [Guid("AFF8D8E6-CE0D-11D3-98BB-00108301CB39")]
-[TypeLibType(((short)(2)))]
+[TypeLibType(TypeLibTypeFlags.FCanCreate)]
 [ClassInterface(ClassInterfaceType.None)]
 public class TallalorIOServersClass : IIOs, TallalorIOServers, IEnumerable {
 
-    [DispId(((int)(2)))]
+    [DispId(2)]
     [MethodImpl(MethodImplOptions.InternalCall)]
     public virtual extern  void Add([In, MarshalAs(UnmanagedType.Struct)] object IIO);
     /// <summary>
     /// DispId -4 is the standard COM enumerator id, so this is what foreach and script For Each
-    /// use. Flag 1 marks the member restricted.
+    /// use. FRestricted marks the member restricted.
     /// </summary>
-    [DispId(((int)(-4)))]
-    [TypeLibFunc(((short)(1)))]
+    [DispId(-4)]
+    [TypeLibFunc(TypeLibFuncFlags.FRestricted)]
     [MethodImpl(MethodImplOptions.InternalCall)]
 [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=1.0.5000.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
 public virtual extern  IEnumerator GetEnumerator();

@@ -10,11 +10,11 @@ namespace DorsaVia
     /// </summary>
     [ComImport()]
     [Guid("AFF8D8EE-CE0D-11D3-98BB-00108301CB39")]
-    [TypeLibType(4160)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IIO : IComponent
     {
         [MethodImpl(MethodImplOptions.InternalCall)]
-        [TypeLibFunc(0x40)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [DispId(101)]
         bool CanHandleConnectionName([In, MarshalAs(UnmanagedType.BStr)] string ConnectionName);
         [MethodImpl(MethodImplOptions.InternalCall)]
@@ -42,7 +42,7 @@ namespace DorsaVia
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(501)]
-        [TypeLibFunc(0x40)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         void Find([In, MarshalAs(UnmanagedType.BStr)] string Expression, out int Count, out Array Addresses);
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(111)]
@@ -81,13 +81,13 @@ namespace DorsaVia
     /// shift Seek, Rewind, Flush and FEOF onto the wrong slots.
     /// </summary>
     [ComImport()]
-    [TypeLibType(4160)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [Guid("AFF8D8FA-CE0D-11D3-98BB-00108301CB39")]
     public interface IIOFile : IIO
     {
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(101)]
-        [TypeLibFunc(0x40)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         bool CanHandleConnectionName([In, MarshalAs(UnmanagedType.BStr)] string ConnectionName);
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(102)]
@@ -104,7 +104,7 @@ namespace DorsaVia
         [DispId(107)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void Enter([MarshalAs(UnmanagedType.Struct), In, Out] ref object Result, [MarshalAs(UnmanagedType.BStr), In] string Format = "K");
-        [TypeLibFunc(0x40)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(501)]
         void Find([MarshalAs(UnmanagedType.BStr), In] string Expression, out int Count, out Array Addresses);
@@ -163,13 +163,13 @@ namespace DorsaVia
     public delegate void IIOEvents_TraceEventHandler([MarshalAs(UnmanagedType.BStr)] string Source, [MarshalAs(UnmanagedType.BStr)] string Message);
 
     /// <summary>
-    /// Dispatch-only source interface (InterfaceType 2), so events are matched by DispId rather
-    /// than by vtable position; DispIds 1 to 4 must stay as they are.
+    /// Dispatch-only source interface (InterfaceIsIDispatch), so events are matched by DispId
+    /// rather than by vtable position; DispIds 1 to 4 must stay as they are.
     /// </summary>
-    [InterfaceType(2)]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     [ComImport()]
     [Guid("AFF8D8F4-CE0D-11D3-98BB-00108301CB39")]
-    [TypeLibType(0x1000)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     public interface IIOEvents
     {
         /// <summary>

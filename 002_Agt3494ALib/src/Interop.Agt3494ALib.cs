@@ -41,7 +41,7 @@ using AGTLOCALELib;
     /// _Agt3494A Interface
     /// </summary>
     [Guid("64068D21-072F-11D4-98C2-00108301CB39")]
-    [TypeLibType(((short)(4304)))]
+    [TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDual | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDispatchable)]
     [ComImport()]
     public interface _Agt3494A {
         
@@ -122,13 +122,13 @@ using AGTLOCALELib;
     /// </summary>
     [ComImport()]
     [Guid("64068D24-072F-11D4-98C2-00108301CB39")]
-    [TypeLibType(((short)(4240)))]
-    [InterfaceType(((short)(2)))]
+    [TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDispatchable)]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface __Agt3494A {
         
         /// <summary>
-        /// InterfaceType 2 makes this a dispatch-only source interface, so the component raises
-        /// these events through IDispatch by DispId.
+        /// InterfaceIsIDispatch makes this a dispatch-only source interface, so the component
+        /// raises these events through IDispatch by DispId.
         /// </summary>
         [DispId(1)]
         [MethodImpl(MethodImplOptions.InternalCall | MethodImplOptions.PreserveSig)]
@@ -496,7 +496,7 @@ using AGTLOCALELib;
     /// </summary>
     [
         ComImport(), 
-        TypeLibType(((short)(32))), 
+        TypeLibType(TypeLibTypeFlags.FControl), 
         ClassInterface(ClassInterfaceType.None), 
         ComSourceInterfaces("Agt3494ALib.__Agt3494A\0\0"), 
         Guid("1C98F162-068A-11D4-98C2-00108301CB39")
