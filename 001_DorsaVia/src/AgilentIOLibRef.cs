@@ -166,23 +166,23 @@ public sealed class IIOEvents_SinkHelper : IIOEvents {
     /// </summary>
     public int m_dwCookie;
     
-    public void BusInterrupt(string Source, int Interrupt, object Data) {
+    public void BusInterrupt(string Source, int Interrupt, object Secondary) {
         // The null checks are needed because the connection point calls every event method on
         // every sink, including sinks created for other events.
         if ((m_BusInterruptDelegate != null)) {
-            m_BusInterruptDelegate(Source, Interrupt, Data);
+            m_BusInterruptDelegate(Source, Interrupt, Secondary);
         }
     }
     
-    public void Trace(string Source, string MessageText) {
+    public void Trace(string Source, string Message) {
         if ((m_TraceDelegate != null)) {
-            m_TraceDelegate(Source, MessageText);
+            m_TraceDelegate(Source, Message);
         }
     }
     
-    public void Error(string Source, string errSource, int errCode, string errMessage) {
+    public void Error(string Source, string ErrorMessage, int ErrorCode, string Location) {
         if ((m_ErrorDelegate != null)) {
-            m_ErrorDelegate(Source, errSource, errCode, errMessage);
+            m_ErrorDelegate(Source, ErrorMessage, ErrorCode, Location);
         }
     }
     
@@ -214,19 +214,13 @@ internal sealed partial class IIOEvents_EventProvider : IIOEvents_Event, IDispos
     /// connection point is released. Callers must hold the lock on this object.
     /// </summary>
     private void Init() {
-        System.Runtime.InteropServices.UCOMIConnectionPoint connectionPoint;
-        connectionPoint = null;
-        Guid eventsGuid;
-        eventsGuid = new Guid(new byte[] {
-                244, 216, 248, 175, 13, 206, 211, 17, 152, 187, 0, 16, 131, 1, 203, 57 });
-        // Finds the connection point for the event interface identified by the GUID bytes above.
-        // The point is kept so each added handler can Advise on it without another lookup.
-        m_ConnectionPointContainer.FindConnectionPoint(ref eventsGuid, out connectionPoint);
-        m_ConnectionPoint = connectionPoint;
+        Guid eventsGuid = typeof(IIOEvents).GUID;
+        // Finds the connection point for the IIOEvents event interface. The point is kept so each
+        // added handler can Advise on it without another lookup.
+        m_ConnectionPointContainer.FindConnectionPoint(ref eventsGuid, out m_ConnectionPoint);
         // A new list is started each time. It holds the one sink helper per registered handler, in
         // the order they were added.
         m_aEventSinkHelpers = new System.Collections.ArrayList();
-        return;
     }
     
     public void add_BusInterrupt(IIOEvents_BusInterruptEventHandler handler) {
@@ -239,10 +233,8 @@ internal sealed partial class IIOEvents_EventProvider : IIOEvents_Event, IDispos
             if ((m_ConnectionPoint == null)) {
                 Init();
             }
-            IIOEvents_SinkHelper sinkHelper;
-            sinkHelper = new IIOEvents_SinkHelper();
-            int cookie;
-            cookie = 0;
+            IIOEvents_SinkHelper sinkHelper = new IIOEvents_SinkHelper();
+            int cookie = 0;
             // Advise runs before the delegate is stored. If Advise throws, the sink is never added
             // to the list, so nothing is left to unadvise later.
             m_ConnectionPoint.Advise(sinkHelper, out cookie);
@@ -258,18 +250,13 @@ internal sealed partial class IIOEvents_EventProvider : IIOEvents_Event, IDispos
     public void remove_BusInterrupt(IIOEvents_BusInterruptEventHandler handler) {
         System.Threading.Monitor.Enter(this);
         try {
-            int count;
             // Count is read once, as 0 while no handler is registered and the list is null. The loop
             // returns right after its only RemoveAt, so the index never passes the shrunken list.
-            count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
-            int index;
-            index = 0;
-            if ((0 >= count)) {
-            }
-            else {
+            int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+            int index = 0;
+            if ((count > 0)) {
                 do  {
-                    IIOEvents_SinkHelper sinkHelper;
-                    sinkHelper = ((IIOEvents_SinkHelper)(m_aEventSinkHelpers[index]));
+                    IIOEvents_SinkHelper sinkHelper = ((IIOEvents_SinkHelper)(m_aEventSinkHelpers[index]));
                     // Only the first sink whose delegate equals the handler is removed. A handler
                     // added twice has to be removed twice.
                     if (((sinkHelper.m_BusInterruptDelegate != null) 
@@ -281,9 +268,7 @@ internal sealed partial class IIOEvents_EventProvider : IIOEvents_Event, IDispos
                         // Count was taken before the removal. A value of 1 means this was the last
                         // sink, so the connection point is released. The next add then calls Init
                         // again.
-                        if ((count > 1)) {
-                        }
-                        else {
+                        if ((count <= 1)) {
                             // Dropping the runtime's reference to the connection point means the
                             // COM source is not kept alive once no handler is registered.
                             Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -314,10 +299,8 @@ internal sealed partial class IIOEvents_EventProvider : IIOEvents_Event, IDispos
             if ((m_ConnectionPoint == null)) {
                 Init();
             }
-            IIOEvents_SinkHelper sinkHelper;
-            sinkHelper = new IIOEvents_SinkHelper();
-            int cookie;
-            cookie = 0;
+            IIOEvents_SinkHelper sinkHelper = new IIOEvents_SinkHelper();
+            int cookie = 0;
             m_ConnectionPoint.Advise(sinkHelper, out cookie);
             sinkHelper.m_dwCookie = cookie;
             sinkHelper.m_TraceDelegate = handler;
@@ -335,23 +318,16 @@ internal sealed partial class IIOEvents_EventProvider : IIOEvents_Event, IDispos
     public void remove_Trace(IIOEvents_TraceEventHandler handler) {
         System.Threading.Monitor.Enter(this);
         try {
-            int count;
-            count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
-            int index;
-            index = 0;
-            if ((0 >= count)) {
-            }
-            else {
+            int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+            int index = 0;
+            if ((count > 0)) {
                 do  {
-                    IIOEvents_SinkHelper sinkHelper;
-                    sinkHelper = ((IIOEvents_SinkHelper)(m_aEventSinkHelpers[index]));
+                    IIOEvents_SinkHelper sinkHelper = ((IIOEvents_SinkHelper)(m_aEventSinkHelpers[index]));
                     if (((sinkHelper.m_TraceDelegate != null) 
                                 && sinkHelper.m_TraceDelegate.Equals(handler))) {
                         m_aEventSinkHelpers.RemoveAt(index);
                         m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
-                        if ((count > 1)) {
-                        }
-                        else {
+                        if ((count <= 1)) {
                             Marshal.ReleaseComObject(m_ConnectionPoint);
                             m_ConnectionPoint = null;
                             m_aEventSinkHelpers = null;
@@ -378,10 +354,8 @@ internal sealed partial class IIOEvents_EventProvider : IIOEvents_Event, IDispos
             if ((m_ConnectionPoint == null)) {
                 Init();
             }
-            IIOEvents_SinkHelper sinkHelper;
-            sinkHelper = new IIOEvents_SinkHelper();
-            int cookie;
-            cookie = 0;
+            IIOEvents_SinkHelper sinkHelper = new IIOEvents_SinkHelper();
+            int cookie = 0;
             m_ConnectionPoint.Advise(sinkHelper, out cookie);
             sinkHelper.m_dwCookie = cookie;
             sinkHelper.m_ErrorDelegate = handler;
@@ -399,23 +373,16 @@ internal sealed partial class IIOEvents_EventProvider : IIOEvents_Event, IDispos
     public void remove_Error(IIOEvents_ErrorEventHandler handler) {
         System.Threading.Monitor.Enter(this);
         try {
-            int count;
-            count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
-            int index;
-            index = 0;
-            if ((0 >= count)) {
-            }
-            else {
+            int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+            int index = 0;
+            if ((count > 0)) {
                 do  {
-                    IIOEvents_SinkHelper sinkHelper;
-                    sinkHelper = ((IIOEvents_SinkHelper)(m_aEventSinkHelpers[index]));
+                    IIOEvents_SinkHelper sinkHelper = ((IIOEvents_SinkHelper)(m_aEventSinkHelpers[index]));
                     if (((sinkHelper.m_ErrorDelegate != null) 
                                 && sinkHelper.m_ErrorDelegate.Equals(handler))) {
                         m_aEventSinkHelpers.RemoveAt(index);
                         m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
-                        if ((count > 1)) {
-                        }
-                        else {
+                        if ((count <= 1)) {
                             Marshal.ReleaseComObject(m_ConnectionPoint);
                             m_ConnectionPoint = null;
                             m_aEventSinkHelpers = null;
@@ -442,10 +409,8 @@ internal sealed partial class IIOEvents_EventProvider : IIOEvents_Event, IDispos
             if ((m_ConnectionPoint == null)) {
                 Init();
             }
-            IIOEvents_SinkHelper sinkHelper;
-            sinkHelper = new IIOEvents_SinkHelper();
-            int cookie;
-            cookie = 0;
+            IIOEvents_SinkHelper sinkHelper = new IIOEvents_SinkHelper();
+            int cookie = 0;
             m_ConnectionPoint.Advise(sinkHelper, out cookie);
             sinkHelper.m_dwCookie = cookie;
             sinkHelper.m_SRQDelegate = handler;
@@ -463,23 +428,16 @@ internal sealed partial class IIOEvents_EventProvider : IIOEvents_Event, IDispos
     public void remove_SRQ(IIOEvents_SRQEventHandler handler) {
         System.Threading.Monitor.Enter(this);
         try {
-            int count;
-            count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
-            int index;
-            index = 0;
-            if ((0 >= count)) {
-            }
-            else {
+            int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+            int index = 0;
+            if ((count > 0)) {
                 do  {
-                    IIOEvents_SinkHelper sinkHelper;
-                    sinkHelper = ((IIOEvents_SinkHelper)(m_aEventSinkHelpers[index]));
+                    IIOEvents_SinkHelper sinkHelper = ((IIOEvents_SinkHelper)(m_aEventSinkHelpers[index]));
                     if (((sinkHelper.m_SRQDelegate != null) 
                                 && sinkHelper.m_SRQDelegate.Equals(handler))) {
                         m_aEventSinkHelpers.RemoveAt(index);
                         m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
-                        if ((count > 1)) {
-                        }
-                        else {
+                        if ((count <= 1)) {
                             Marshal.ReleaseComObject(m_ConnectionPoint);
                             m_ConnectionPoint = null;
                             m_aEventSinkHelpers = null;

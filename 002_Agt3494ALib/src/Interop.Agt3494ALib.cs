@@ -234,28 +234,10 @@ using AGTLOCALELib;
         /// Init method
         /// </summary>
         private void Init() {
-            UCOMIConnectionPoint connectionPoint = null;
             // Identifies the outgoing events interface whose connection point is looked up in the
             // container.
-            Guid eventsInterfaceId = new System.Guid(new byte[] {
-                        36,
-                        141,
-                        6,
-                        100,
-                        47,
-                        7,
-                        212,
-                        17,
-                        152,
-                        194,
-                        0,
-                        16,
-                        131,
-                        1,
-                        203,
-                        57});
-            m_ConnectionPointContainer.FindConnectionPoint(ref eventsInterfaceId, out connectionPoint);
-            m_ConnectionPoint = ((UCOMIConnectionPoint)(connectionPoint));
+            Guid eventsInterfaceId = typeof(__Agt3494A).GUID;
+            m_ConnectionPointContainer.FindConnectionPoint(ref eventsInterfaceId, out m_ConnectionPoint);
             // The sink list is created together with the connection point, so it is null whenever
             // m_ConnectionPoint is null, and the remove_ methods then count no sinks.
             m_aEventSinkHelpers = new System.Collections.ArrayList();
@@ -305,9 +287,8 @@ using AGTLOCALELib;
                         ; (index < count); 
                         index = (index + 1)) {
                         __Agt3494A_SinkHelper sinkHelper = ((__Agt3494A_SinkHelper)(m_aEventSinkHelpers[index]));
-                        if ((((sinkHelper.m_OnDisconnectDelegate != null) 
-                                    && sinkHelper.m_OnDisconnectDelegate.Equals(handler)) 
-                                    == true)) {
+                        if (((sinkHelper.m_OnDisconnectDelegate != null) 
+                                    && sinkHelper.m_OnDisconnectDelegate.Equals(handler))) {
                             // The sink leaves the list before Unadvise, and the loop stops right
                             // after, so the shifted indexes are never read again.
                             m_aEventSinkHelpers.RemoveAt(index);
@@ -375,9 +356,8 @@ using AGTLOCALELib;
                         ; (index < count); 
                         index = (index + 1)) {
                         __Agt3494A_SinkHelper sinkHelper = ((__Agt3494A_SinkHelper)(m_aEventSinkHelpers[index]));
-                        if ((((sinkHelper.m_OnSRQDelegate != null) 
-                                    && sinkHelper.m_OnSRQDelegate.Equals(handler)) 
-                                    == true)) {
+                        if (((sinkHelper.m_OnSRQDelegate != null) 
+                                    && sinkHelper.m_OnSRQDelegate.Equals(handler))) {
                             // The sink leaves the list before Unadvise, and the loop stops right
                             // after, so the shifted indexes are never read again.
                             m_aEventSinkHelpers.RemoveAt(index);
