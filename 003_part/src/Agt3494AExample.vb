@@ -152,7 +152,7 @@ Public Class Agt3494AExample
     Private Sub Setup()
         Dim TmrRd As Double 'The delay of the timer between scans in seconds
         Dim TrigCnt As Long    'Scan count
-        Dim NetDly As Integer    'Number of channels in the scan list
+        Dim NumChans As Integer    'Number of channels in the scan list
         Dim TDly As Double    'Channel delay in seconds
 
         Try
@@ -200,7 +200,7 @@ Public Class Agt3494AExample
                 .IO.Enter(ReturnedData, "K")
                 ' Values are read back from the instrument rather than hard-coded, so NumRdgs and
                 ' TotTime follow whatever the commands above set.
-                NetDly = Val(ReturnedData)
+                NumChans = Val(ReturnedData)
 
                 ' Determine Number of Readings (Trigger Count)
                 .Output("TRIGger:COUNt?")
@@ -219,12 +219,12 @@ Public Class Agt3494AExample
 
                 ' Expected buffer total, for example 40 channels times 2 triggers = 80. Readings
                 ' waits for exactly this count and then removes this many readings.
-                NumRdgs = NetDly * TrigCnt
+                NumRdgs = NumChans * TrigCnt
                 ' Estimated run time, used only for display. Every trigger but the first adds one
                 ' timer period, and the last scan adds the channel delays plus 2 s. For example,
                 ' timer 10, count 2, 40 channels and delay 0.1 give (20 - 10) + (4 + 2) = 16
                 ' seconds.
-                TotTime = ((TmrRd * TrigCnt) - TmrRd) + ((NetDly * TDly) + 2)
+                TotTime = ((TmrRd * TrigCnt) - TmrRd) + ((NumChans * TDly) + 2)
             End With
 
             Check_Error("Setup")
@@ -303,15 +303,16 @@ Public Class Agt3494AExample
 
                 ' Strip It Up To Its Componets
                 RtnDat = RtnDat.Remove(Len(RtnDat) - 1, 1)
-                ' Splits the reply at its commas: the first field goes to CHRd, the second to Rd,
-                ' and the remainder, commas included, to Tm. A reply without a comma makes Mid
-                ' receive a negative length and throw, which the Catch handles.
-                CHRd = Mid(RtnDat, 1, InStr(RtnDat, ",") - 1)
-                RtnDat = Mid(RtnDat, InStr(RtnDat, ",") + 1, Len(RtnDat))
+                ' Splits the reply at its commas: the first field, the reading, goes to Rd, the
+                ' second, its time stamp, to Tm, and the remainder, commas included, to CHRd, the
+                ' channel. A reply without a comma makes Mid receive a negative length and throw,
+                ' which the Catch handles.
                 Rd = Mid(RtnDat, 1, InStr(RtnDat, ",") - 1)
-                Tm = Mid(RtnDat, InStr(RtnDat, ",") + 1, Len(RtnDat))
+                RtnDat = Mid(RtnDat, InStr(RtnDat, ",") + 1, Len(RtnDat))
+                Tm = Mid(RtnDat, 1, InStr(RtnDat, ",") - 1)
+                CHRd = Mid(RtnDat, InStr(RtnDat, ",") + 1, Len(RtnDat))
                 ' Print Reading Sample to Screen
-                List1.Items.Add(Str(Val(Indx)) & vbTab & Tm & vbTab & CHRd & vbTab & Rd)
+                List1.Items.Add(Str(Indx) & vbTab & CHRd & vbTab & Rd & vbTab & Tm)
             Next Indx
 
             Check_Error("Readings")
